@@ -166,7 +166,6 @@ Public Class Form1
         Err.Clear()
         CopyTarget1 = True
         Try
-            lastcopytime = My.Computer.Clock.LocalTime
             fileinfo1 = My.Computer.FileSystem.GetFileInfo(e.FullPath)
             fileinfo2 = My.Computer.FileSystem.GetFileInfo(newfullpath)
             If fileinfo1.Length > 0 Then
@@ -185,6 +184,7 @@ Public Class Form1
                     TextBox1.AppendText("Copy " & e.FullPath & Environment.NewLine)
 
                 End If
+                lastcopytime = My.Computer.Clock.LocalTime
 SkipCopy:
                 Me.lastcopiedfile = e.FullPath
             End If
@@ -644,6 +644,7 @@ SkipCopy:
     Private Sub ChangeSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeSettingsToolStripMenuItem.Click
         If My.Settings.BworkerWorks = False Then
             Dialog1.ShowDialog()
+            FileSystemWatcher1.Path = My.Settings.SourceDir
         End If
     End Sub
 
