@@ -1,7 +1,8 @@
 Public Class Dialog1
 
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Opens with the saved values.
+    Private Sub Dialog1_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        ' Opens with the saved values each time; the default instance is reused.
+        If Not Visible Then Return
         TextBox1.Text = My.Settings.SourceDir
         TextBox2.Text = My.Settings.TargetDir
         TextBox3.Text = My.Settings.TargetDir2

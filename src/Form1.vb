@@ -645,6 +645,7 @@ SkipCopy:
         If My.Settings.BworkerWorks = False Then
             Dialog1.ShowDialog()
             FileSystemWatcher1.Path = My.Settings.SourceDir
+            TextBox2.Text = My.Settings.SourceDir : TextBox3.Text = My.Settings.TargetDir : TextBox4.Text = My.Settings.TargetDir2
         End If
     End Sub
 
