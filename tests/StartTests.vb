@@ -5,16 +5,10 @@ Public Class StartTests
         Settings.LastFullCopy = #1/2/2020# : Settings.Save()
         Dim shown As String = Nothing, columns As Integer
         RunUi(Sub()
-                  Dim timer As New System.Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
-                  AddHandler timer.Tick, Sub()
-                                             Dim f = Global.Data_Replicator.My.MyProject.Forms.Form1
-                                             If Not f.Visible OrElse Answered.Count = 0 Then Return
-                                             timer.Stop()
-                                             shown = f.TextBox2.Text & "|" & f.TextBox3.Text & "|" & f.TextBox6.Text
-                                             columns = f.DataGridView1.ColumnCount
-                                             Finish(f)
-                                         End Sub
-                  Started() : WaitFor(Function() shown IsNot Nothing)
+                  Dim f = Started()
+                  shown = f.TextBox2.Text & "|" & f.TextBox3.Text & "|" & f.TextBox6.Text
+                  columns = f.DataGridView1.ColumnCount
+                  Finish(f)
               End Sub)
         Assert.Equal(Settings.SourceDir & "|" & Settings.TargetDir & "|" & CStr(#1/2/2020#), shown)
         Assert.Equal(4, columns)

@@ -3,10 +3,8 @@ Imports Data_Replicator
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Runs the program's forms on a thread of their own and answers the modal boxes they open.</summary>
+''' <summary>Runs the program's forms on one UI thread and answers the modal boxes they open.</summary>
 Module Ui
-    ''' <summary>Called with the topmost modal form; by default it clicks the button whose text is Reply.</summary>
-    Public OnModal As Action(Of Form)
     Public Reply As String
     Public Answered As New List(Of String)
 
@@ -55,7 +53,7 @@ Module Ui
                             Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
                             If top Is Nothing Then Return
                             Answered.Add(top.Text)
-                            If OnModal IsNot Nothing Then OnModal(top) Else Click(top, Reply)
+                            Click(top, Reply)
                         End Sub
                     For Each item In Work.GetConsumingEnumerable()
                         item()
@@ -64,7 +62,7 @@ Module Ui
             UiThread.SetApartmentState(ApartmentState.STA)
             UiThread.Start()
         End If
-        Reply = "OK" : OnModal = Nothing : Answered.Clear()
+        Reply = "OK" : Answered.Clear()
         Dim err As Exception = Nothing
         Dim done As New ManualResetEventSlim()
         Work.Add(Sub()
@@ -82,7 +80,7 @@ Module Ui
     Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Double = 20)
         Dim until As Date = Date.Now.AddSeconds(seconds)
         Do Until condition()
-            If Date.Now > until Then Throw New TimeoutException("condition not met; answered " & String.Join(",", Answered) & "; " & String.Join(",", Application.OpenForms.Cast(Of Form)().Select(Function(x) x.Text & x.Modal)))
+            If Date.Now > until Then Throw New TimeoutException("condition not met")
             Application.DoEvents()
             Thread.Sleep(20)
         Loop
