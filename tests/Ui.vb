@@ -7,6 +7,8 @@ Imports Data_Replicator
 Module Ui
     Public Reply As String
     Public Answered As New List(Of String)
+    ''' <summary>Fills a modal form before it is answered.</summary>
+    Public Fill As Action(Of Form)
 
     Function Settings() As Global.Data_Replicator.My.MySettings
         Return Global.Data_Replicator.My.MySettings.Default
@@ -53,7 +55,14 @@ Module Ui
                             Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
                             If top Is Nothing Then Return
                             Answered.Add(top.Text)
-                            Click(top, Reply)
+                            ' Mono does not fire a timer again while its tick runs, so the click,
+                            ' which may open the next modal box, comes after the tick.
+                            answering.Stop()
+                            top.BeginInvoke(Sub()
+                                                answering.Start()
+                                                If Fill IsNot Nothing Then Fill(top)
+                                                Click(top, Reply)
+                                            End Sub)
                         End Sub
                     For Each item In Work.GetConsumingEnumerable()
                         item()
@@ -62,7 +71,7 @@ Module Ui
             UiThread.SetApartmentState(ApartmentState.STA)
             UiThread.Start()
         End If
-        Reply = "OK" : Answered.Clear()
+        Reply = "OK" : Fill = Nothing : Answered.Clear()
         Dim err As Exception = Nothing
         Dim done As New ManualResetEventSlim()
         Work.Add(Sub()
@@ -105,7 +114,7 @@ Module Ui
     ''' <summary>Closes the window as a user does, confirming the question.</summary>
     Sub Finish(f As Form1)
         f.FileSystemWatcher1.EnableRaisingEvents = False
-        Reply = "OK"
+        Reply = "OK" : Fill = Nothing
         f.Close()
     End Sub
 End Module
