@@ -63,6 +63,7 @@ Public Class Form1
         FileSystemWatcher1.IncludeSubdirectories = True
         TextBox2.Text = My.Settings.SourceDir
         TextBox3.Text = My.Settings.TargetDir
+        TextBox4.Text = My.Settings.TargetDir2
 
         DataGridView1.ColumnCount = 4
         DataGridView1.Columns(0).Name = "Source Path"

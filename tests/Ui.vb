@@ -24,7 +24,7 @@ Module Ui
         With Settings()
             .SourceDir = Path.Combine(root, "src") : .TargetDir = Path.Combine(root, "t1") : .TargetDir2 = Path.Combine(root, "t2")
             .MinimizeAtStart = False : .FullMirrorStart = False : .RemindMe = False : .ProgressBar = True
-            .DeltaRead = 3 : .ErrorHandleDelay = 0 : .CodeStr1 = .Properties("CodeStr1").DefaultValue
+            .DeltaRead = 3 : .ErrorHandleDelay = 0
             .Save()
         End With
         Return root
