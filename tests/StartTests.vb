@@ -1,7 +1,7 @@
 Public Class StartTests
     <Fact>
     Sub StartShowsSettingsAndTheAboutBoxOfAnUnregisteredCopy()
-        Dim root = NewFolders()
+        NewFolders()
         Settings.LastFullCopy = #1/2/2020# : Settings.Save()
         Dim shown As String = Nothing, columns As Integer
         RunUi(Sub()
