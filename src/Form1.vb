@@ -58,8 +58,8 @@ Public Class Form1
         MsgBox("Target Drive 1 " & Microsoft.VisualBasic.Left(My.Settings.TargetDir, 3) & " not existent ! Chose existing Target Dir for Target 1", _
               MsgBoxStyle.Critical, "Error") : Dialog1.ShowDialog()
         FileSystemWatcher1.Path = My.Settings.SourceDir
-        ' Replaces the designer's LastWrite filter, so only attribute changes raise Changed.
-        FileSystemWatcher1.NotifyFilter = IO.NotifyFilters.Attributes
+        ' Adds attribute changes to the designer's LastWrite filter, so both raise Changed.
+        FileSystemWatcher1.NotifyFilter = IO.NotifyFilters.Attributes Or IO.NotifyFilters.LastWrite
         FileSystemWatcher1.IncludeSubdirectories = True
         TextBox2.Text = My.Settings.SourceDir
         TextBox3.Text = My.Settings.TargetDir
@@ -165,7 +165,6 @@ Public Class Form1
         ' and event "C:\Data\x\a.txt" give "E:\Bak\x\a.txt".
         newfullpath = My.Settings.TargetDir & Microsoft.VisualBasic.Right(e.FullPath, (Microsoft.VisualBasic.Len(e.FullPath) - Microsoft.VisualBasic.Len(My.Settings.SourceDir)))
         Err.Clear()
-        CopyTarget1 = True
         Try
             fileinfo1 = My.Computer.FileSystem.GetFileInfo(e.FullPath)
             fileinfo2 = My.Computer.FileSystem.GetFileInfo(newfullpath)
@@ -207,8 +206,8 @@ SkipCopy:
     End Sub
 
     Private Sub StartCopy()
-        ' BworkerWorks keeps a second full copy from starting while one runs. The error list is
-        ' cleared because the full pass covers every file again.
+        ' BworkerWorks keeps a second full copy from starting while one runs. The rows of the chosen
+        ' target are cleared because the full pass covers every file again.
         If My.Settings.BworkerWorks = False Then
             Timer1.Enabled = False
             Button3.Enabled = False
@@ -219,7 +218,9 @@ SkipCopy:
             ToolStripMenuItem1.Enabled = False
             Timer1.Enabled = False
             My.Settings.BworkerWorks = True
-            DataGridView1.Rows.Clear()
+            For r As Integer = DataGridView1.RowCount - 1 To 0 Step -1
+                If DataGridView1.Rows(r).Cells(3).Value = IIf(CopyTarget1, "1", "2") Then DataGridView1.Rows.RemoveAt(r)
+            Next
             BackgroundWorker1.RunWorkerAsync()
         End If
 
@@ -275,9 +276,10 @@ SkipCopy:
         ProgressBar1.Value = e.ProgressPercentage
         If Me.BWMessage <> "" Then TextBox1.AppendText(BWMessage & Environment.NewLine)
 
-        If Me.CopyError = True Then
-            ErrMsg(Me.BWErr(0), Me.BWErr(1), Me.BWErr(2), Me.BWErr(3))
-            CopyError = False
+        ' A failed file comes as a copy of its error row, so a later failure cannot overwrite it.
+        If e.UserState IsNot Nothing Then
+            ErrMsg(e.UserState(0), e.UserState(1), e.UserState(2), e.UserState(3))
+            Timer1.Enabled = True
         End If
 
     End Sub
@@ -402,6 +404,7 @@ SkipCopy:
             End If
 
             blink = True
+            Dim failed As Object = Nothing
 
             Try
                 If (System.IO.File.Exists(newfullpath)) Then
@@ -432,7 +435,7 @@ SkipCopy:
                     Else
                         BWErr(3) = "2"
                     End If
-                    Timer1.Enabled = True
+                    failed = BWErr.Clone()
                     CopyError = True
 
                 ElseIf (System.IO.File.GetLastWriteTime(newfullpath)) = (System.IO.File.GetLastWriteTime(foundFile)) Then
@@ -446,7 +449,7 @@ SkipCopy:
                     Else
                         BWErr(3) = "2"
                     End If
-                    Timer1.Enabled = True
+                    failed = BWErr.Clone()
                     CopyError = True
                 End If
 
@@ -455,7 +458,7 @@ SkipCopy:
             cycle = cycle + 1
             ' Same reset as in DeleteFilesAndDirs.
             If cycle > maxfilecount Then cycle = 0
-            bw.ReportProgress((cycle / maxfilecount) * 100)
+            bw.ReportProgress((cycle / maxfilecount) * 100, failed)
 
         Next
 

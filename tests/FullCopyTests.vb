@@ -4,6 +4,15 @@ Public Class FullCopyTests
         WaitFor(Function() Not Settings.BworkerWorks AndAlso f.Button3.Enabled)
     End Sub
 
+    ''' <summary>New folders whose source holds count small files, 1.txt and up.</summary>
+    Private Shared Function FoldersWithFiles(count As Integer) As String
+        Dim root = NewFolders()
+        For i = 1 To count
+            File.WriteAllText(Path.Combine(root, "src", i & ".txt"), "x")
+        Next
+        Return root
+    End Function
+
     <Fact>
     Sub ManualFullCopyCopiesMissingAndDifferingFilesToEachTarget()
         Dim root = NewFolders()
@@ -28,6 +37,40 @@ Public Class FullCopyTests
     End Sub
 
     <Fact>
+    Sub EveryFailedFileIsListedTheCopyIsNotRecordedAndTheFilesAreRetried()
+        Dim root = FoldersWithFiles(300)
+        ' Folders in the place of six target files make their copies fail.
+        Dim blocked = Enumerable.Range(1, 6).Select(Function(i) Path.Combine(root, "t1", i & ".txt")).ToArray()
+        Array.ForEach(blocked, Sub(d) Directory.CreateDirectory(d))
+        RunUi(Sub()
+                  Dim f = Started()
+                  Dim before = Settings.LastFullCopy
+                  RunFullCopy(f, f.Button3)
+                  Assert.Equal(6, f.DataGridView1.RowCount)
+                  Assert.Equal(before, Settings.LastFullCopy)
+                  Array.ForEach(blocked, Sub(d) Directory.Delete(d))
+                  WaitFor(Function() f.DataGridView1.RowCount = 0 AndAlso blocked.All(Function(x) File.Exists(x)))
+                  Finish(f)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Sub ALiveCopyDuringAFullCopyToTarget2LeavesTheCopyRecordedForTarget2()
+        Dim root = FoldersWithFiles(3000)
+        RunUi(Sub()
+                  Dim f = Started()
+                  Dim before = {Settings.LastFullCopy, Settings.LastFullCopyT2}
+                  f.Button6.PerformClick()
+                  File.SetLastWriteTime(Path.Combine(root, "src", "1.txt"), Date.Now)
+                  WaitFor(Function() File.Exists(Path.Combine(root, "t1", "1.txt")))
+                  WaitFor(Function() f.Button3.Enabled)
+                  Assert.Equal(before(0), Settings.LastFullCopy)
+                  Assert.NotEqual(before(1), Settings.LastFullCopyT2)
+                  Finish(f)
+              End Sub)
+    End Sub
+
+    <Fact>
     Sub FullSyncDeletesWhatTheSourceLacks()
         Dim root = NewFolders()
         File.WriteAllText(Path.Combine(root, "src", "keep.txt"), "keep")
@@ -45,10 +88,7 @@ Public Class FullCopyTests
 
     <Fact>
     Sub CancelStopsTheFullCopy()
-        Dim root = NewFolders()
-        For i = 1 To 3000
-            File.WriteAllText(Path.Combine(root, "src", i & ".txt"), "x")
-        Next
+        Dim root = FoldersWithFiles(3000)
         RunUi(Sub()
                   Dim f = Started()
                   Dim before = Settings.LastFullCopy

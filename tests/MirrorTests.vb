@@ -16,6 +16,10 @@ Public Class MirrorTests
                   Pump(1)
                   File.SetLastWriteTime(source, Date.Now)
                   WaitFor(Function() File.ReadAllText(target) = "bbb")
+                  ' A plain save, with no attribute change, is mirrored too.
+                  Pump(1)
+                  File.AppendAllText(source, "c")
+                  WaitFor(Function() File.ReadAllText(target) = "bbbc")
                   Finish(f)
               End Sub)
     End Sub
