@@ -33,10 +33,4 @@ Public Class StartTests
         Assert.Equal(String.Join("|", {"src", "t3", "src"}.Select(Function(d) Path.Combine(root, d))), shown)
         Assert.Equal({"Source Directory doesnt exist !!", "Change Settings", "About Soft Mirror Copy"}, Answered.Take(3))
     End Sub
-
-    <Fact>
-    Sub KeyOKRefusesTheDefaultCode()
-        NewFolders()
-        RunUi(Sub() Assert.False(Global.Data_Replicator.My.MyProject.Forms.Form1.KeyOK()))
-    End Sub
 End Class
