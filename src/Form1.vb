@@ -170,10 +170,9 @@ Public Class Form1
             fileinfo2 = My.Computer.FileSystem.GetFileInfo(newfullpath)
             If fileinfo1.Length > 0 Then
                 If System.IO.File.Exists(newfullpath) Then    ' suppress repeated copies at short intervals to the same file (files flushed before closed) or identical file length after close
-                    ' DeltaRead is in seconds and one second is 10,000,000 ticks, so DeltaRead 3
-                    ' allows 30,000,000 ticks. The skip also needs the same path as the previous
+                    ' DeltaRead is in seconds. The skip also needs the same path as the previous
                     ' event and equal source and target lengths.
-                    If e.FullPath = Me.lastcopiedfile And My.Computer.Clock.LocalTime.Ticks <= (lastcopytime.Ticks + CInt(My.Settings.DeltaRead) * 10000000) And fileinfo1.Length = fileinfo2.Length Then GoTo SkipCopy
+                    If e.FullPath = Me.lastcopiedfile And My.Computer.Clock.LocalTime.Ticks <= (lastcopytime.Ticks + My.Settings.DeltaRead * TimeSpan.TicksPerSecond) And fileinfo1.Length = fileinfo2.Length Then GoTo SkipCopy
                     ' Attributes are cleared so a read-only target can be overwritten.
                     System.IO.File.SetAttributes(newfullpath, 0) ' Clear all Attributes when changing a file)
                     My.Computer.FileSystem.CopyFile(e.FullPath, newfullpath, True)
@@ -490,9 +489,8 @@ SkipCopy:
 
         ' check if the background copy is already running in order to avoid parallel copies
         If Not My.Settings.BworkerWorks Then
-            ' Retries wait ErrorHandleDelay seconds after the last watcher copy. For example, 5
-            ' means 50,000,000 ticks.
-            If My.Computer.Clock.LocalTime.Ticks > (lastcopytime.Ticks + CInt(My.Settings.ErrorHandleDelay) * 10000000) Then
+            ' Retries wait ErrorHandleDelay seconds after the last watcher copy.
+            If My.Computer.Clock.LocalTime.Ticks > (lastcopytime.Ticks + My.Settings.ErrorHandleDelay * TimeSpan.TicksPerSecond) Then
                 blink = True
                 blinkstart = My.Computer.Clock.LocalTime
 
@@ -656,9 +654,9 @@ SkipCopy:
 
     Private Sub TrayActionTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrayActionTimer.Tick
 
-        ' The icon keeps flashing for one second, 10,000,000 ticks, after blinkstart even once
+        ' The icon keeps flashing for one second after blinkstart even once
         ' blink is off. Each 300 ms tick swaps red and blue.
-        If (blink) Or (My.Computer.Clock.LocalTime.Ticks < (blinkstart.Ticks + 10000000)) Then
+        If (blink) Or (My.Computer.Clock.LocalTime.Ticks < (blinkstart.Ticks + TimeSpan.TicksPerSecond)) Then
             If blue Then
                 NotifyIcon1.Icon = redicon
                 blue = False
