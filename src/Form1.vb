@@ -128,28 +128,23 @@ Public Class Form1
     ''' Keeps one row per source path: an existing row is overwritten, otherwise a row is added. The
     ''' columns are path, description, time and target.
     ''' </summary>
-    Private Sub ErrMsg(ByVal mgs1 As String, ByVal mgs2 As String, ByVal mgs3 As String, ByVal mgs4 As String) ' mgs4: "1" Target 1, "2" Target 2
+    Private Sub ErrMsg(ByVal sourcepath As String, ByVal description As String, ByVal time As String, ByVal target As String) ' target: "1" Target 1, "2" Target 2
 
         Dim r As Integer
         Dim found As Boolean
-        Dim Xerrmsg(3) As String
         r = 0
         found = False
-        Xerrmsg(0) = mgs1
-        Xerrmsg(1) = mgs2
-        Xerrmsg(2) = mgs3
-        Xerrmsg(3) = mgs4
 
         For r = 0 To (DataGridView1.RowCount - 1)
-            If DataGridView1.Rows(r).Cells(0).Value = mgs1 Then
+            If DataGridView1.Rows(r).Cells(0).Value = sourcepath Then
                 found = True
-                DataGridView1.Rows(r).Cells(1).Value = mgs2
-                DataGridView1.Rows(r).Cells(2).Value = mgs3
-                DataGridView1.Rows(r).Cells(3).Value = mgs4
+                DataGridView1.Rows(r).Cells(1).Value = description
+                DataGridView1.Rows(r).Cells(2).Value = time
+                DataGridView1.Rows(r).Cells(3).Value = target
             End If
 
         Next
-        If found = False Then DataGridView1.Rows.Add(Xerrmsg)
+        If found = False Then DataGridView1.Rows.Add(sourcepath, description, time, target)
 
     End Sub
 
