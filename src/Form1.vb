@@ -478,9 +478,7 @@ SkipCopy:
         Dim targetbuffer As String
         Dim targetname As String
         Dim target As String
-        ' This local array shadows the ErrMsg method, which is why the method is called as
-        ' Me.ErrMsg below.
-        Dim ErrMsg(3) As String
+        Dim errorrow(3) As String
 
         ' check if the background copy is already running in order to avoid parallel copies
         If Not My.Settings.BworkerWorks Then
@@ -506,27 +504,27 @@ SkipCopy:
                                 My.Computer.FileSystem.CopyFile(targetbuffer, targetname, True)
                                 Me.TextBox1.AppendText("Copy of " & targetbuffer & Environment.NewLine)
                             Catch
-                                ErrMsg(0) = targetbuffer
-                                ErrMsg(1) = Err.Description
-                                ErrMsg(2) = My.Computer.Clock.LocalTime
+                                errorrow(0) = targetbuffer
+                                errorrow(1) = Err.Description
+                                errorrow(2) = My.Computer.Clock.LocalTime
                                 If target = My.Settings.TargetDir Then
-                                    ErrMsg(3) = "1"
+                                    errorrow(3) = "1"
                                 Else
-                                    ErrMsg(3) = "2"
+                                    errorrow(3) = "2"
                                 End If
 
-                                Me.ErrMsg(ErrMsg(0), ErrMsg(1), ErrMsg(2), ErrMsg(3))
+                                Me.ErrMsg(errorrow(0), errorrow(1), errorrow(2), errorrow(3))
                             End Try
                         Else
-                            ErrMsg(0) = targetbuffer
-                            ErrMsg(1) = "File in use, copy later " & targetbuffer
-                            ErrMsg(2) = My.Computer.Clock.LocalTime
+                            errorrow(0) = targetbuffer
+                            errorrow(1) = "File in use, copy later " & targetbuffer
+                            errorrow(2) = My.Computer.Clock.LocalTime
                             If target = My.Settings.TargetDir Then
-                                ErrMsg(3) = "1"
+                                errorrow(3) = "1"
                             Else
-                                ErrMsg(3) = "2"
+                                errorrow(3) = "2"
                             End If
-                            Me.ErrMsg(ErrMsg(0), ErrMsg(1), ErrMsg(2), ErrMsg(3))
+                            Me.ErrMsg(errorrow(0), errorrow(1), errorrow(2), errorrow(3))
                         End If
                     Else
                         Me.TextBox1.AppendText("No Copy (inexistent) of " & targetbuffer & Environment.NewLine)
