@@ -150,8 +150,8 @@ Public Class Form1
 
     Private Sub FileSystemWatcher1_Changed_1(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Changed
         Dim newfullpath As String
-        Dim fileinfo1 As System.IO.FileInfo
-        Dim fileinfo2 As System.IO.FileInfo
+        Dim sourcefileinfo As System.IO.FileInfo
+        Dim targetfileinfo As System.IO.FileInfo
 
         blink = True
         blinkstart = My.Computer.Clock.LocalTime
@@ -161,13 +161,13 @@ Public Class Form1
         newfullpath = My.Settings.TargetDir & Microsoft.VisualBasic.Right(e.FullPath, (Microsoft.VisualBasic.Len(e.FullPath) - Microsoft.VisualBasic.Len(My.Settings.SourceDir)))
         Err.Clear()
         Try
-            fileinfo1 = My.Computer.FileSystem.GetFileInfo(e.FullPath)
-            fileinfo2 = My.Computer.FileSystem.GetFileInfo(newfullpath)
-            If fileinfo1.Length > 0 Then
+            sourcefileinfo = My.Computer.FileSystem.GetFileInfo(e.FullPath)
+            targetfileinfo = My.Computer.FileSystem.GetFileInfo(newfullpath)
+            If sourcefileinfo.Length > 0 Then
                 If System.IO.File.Exists(newfullpath) Then    ' suppress repeated copies at short intervals to the same file (files flushed before closed) or identical file length after close
                     ' DeltaRead is in seconds. The skip also needs the same path as the previous
                     ' event and equal source and target lengths.
-                    If e.FullPath = Me.lastcopiedfile And My.Computer.Clock.LocalTime.Ticks <= (lastcopytime.Ticks + My.Settings.DeltaRead * TimeSpan.TicksPerSecond) And fileinfo1.Length = fileinfo2.Length Then GoTo SkipCopy
+                    If e.FullPath = Me.lastcopiedfile And My.Computer.Clock.LocalTime.Ticks <= (lastcopytime.Ticks + My.Settings.DeltaRead * TimeSpan.TicksPerSecond) And sourcefileinfo.Length = targetfileinfo.Length Then GoTo SkipCopy
                     ' Attributes are cleared so a read-only target can be overwritten.
                     System.IO.File.SetAttributes(newfullpath, 0) ' Clear all Attributes when changing a file)
                     My.Computer.FileSystem.CopyFile(e.FullPath, newfullpath, True)
@@ -279,7 +279,7 @@ SkipCopy:
     End Sub
 
     Private Sub DeleteFilesAndDirs(ByVal bw As BackgroundWorker, ByVal e As DoWorkEventArgs)
-        Dim newfullpath, missingpart As String
+        Dim newfullpath, targetdir As String
         Dim cycle As Integer
         cycle = 0
         blink = True
@@ -287,19 +287,19 @@ SkipCopy:
 
         ' Walks the chosen target and deletes entries that have no counterpart under SourceDir.
         If CopyTarget1 Then
-            missingpart = My.Settings.TargetDir
+            targetdir = My.Settings.TargetDir
         Else
-            missingpart = My.Settings.TargetDir2
+            targetdir = My.Settings.TargetDir2
         End If
-        If System.IO.Directory.Exists(Microsoft.VisualBasic.Left(missingpart, 3)) = False Then _
-        MsgBox("Target Drive " & Microsoft.VisualBasic.Left(missingpart, 3) & " not existent !!!!", _
+        If System.IO.Directory.Exists(Microsoft.VisualBasic.Left(targetdir, 3)) = False Then _
+        MsgBox("Target Drive " & Microsoft.VisualBasic.Left(targetdir, 3) & " not existent !!!!", _
                MsgBoxStyle.Critical, "Error") : Return
-        Dim maxfilecount As Integer = getfilecount(missingpart)
+        Dim maxfilecount As Integer = getfilecount(targetdir)
 
         For Each foundFile As String In My.Computer.FileSystem.GetFiles _
-       (missingpart,
+       (targetdir,
         Global.Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*")
-            newfullpath = My.Settings.SourceDir & Microsoft.VisualBasic.Right(foundFile, (Microsoft.VisualBasic.Len(foundFile) - Microsoft.VisualBasic.Len(missingpart)))
+            newfullpath = My.Settings.SourceDir & Microsoft.VisualBasic.Right(foundFile, (Microsoft.VisualBasic.Len(foundFile) - Microsoft.VisualBasic.Len(targetdir)))
             Err.Clear()
 
             If bw.CancellationPending Then
@@ -331,9 +331,9 @@ SkipCopy:
         ' Directories missing in source are removed after the file pass, together with anything
         ' left inside them.
         For Each foundDir As String In My.Computer.FileSystem.GetDirectories _
-                  (missingpart,
+                  (targetdir,
                    Global.Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*")
-            newfullpath = My.Settings.SourceDir & Microsoft.VisualBasic.Right(foundDir, (Microsoft.VisualBasic.Len(foundDir) - Microsoft.VisualBasic.Len(missingpart)))
+            newfullpath = My.Settings.SourceDir & Microsoft.VisualBasic.Right(foundDir, (Microsoft.VisualBasic.Len(foundDir) - Microsoft.VisualBasic.Len(targetdir)))
             Err.Clear()
             If bw.CancellationPending Then
                 e.Cancel = True
@@ -475,7 +475,7 @@ SkipCopy:
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim targetbuffer As String
+        Dim sourcefile As String
         Dim targetname As String
         Dim target As String
         Dim errorrow(3) As String
@@ -489,22 +489,22 @@ SkipCopy:
 
                 If DataGridView1.RowCount > 0 Then
                     If DataGridView1.Rows(0).Cells(3).Value = "1" Then target = My.Settings.TargetDir Else target = My.Settings.TargetDir2
-                    targetbuffer = DataGridView1.Rows(0).Cells(0).Value
+                    sourcefile = DataGridView1.Rows(0).Cells(0).Value
                     ' The head row is removed before it is retried. A new failure is appended at
                     ' the end by ErrMsg, so each 500 ms tick handles one file and the list
                     ' rotates.
                     DataGridView1.Rows.Remove(DataGridView1.Rows(0))
                     ' A source file that no longer exists is dropped from the list and only
                     ' logged.
-                    If System.IO.File.Exists(targetbuffer) Then
-                        If IsFileInUse(targetbuffer) = False Then
+                    If System.IO.File.Exists(sourcefile) Then
+                        If IsFileInUse(sourcefile) = False Then
                             Try
-                                targetname = target & Microsoft.VisualBasic.Right(targetbuffer, (Microsoft.VisualBasic.Len(targetbuffer) - Microsoft.VisualBasic.Len(My.Settings.SourceDir)))
+                                targetname = target & Microsoft.VisualBasic.Right(sourcefile, (Microsoft.VisualBasic.Len(sourcefile) - Microsoft.VisualBasic.Len(My.Settings.SourceDir)))
                                 If System.IO.File.Exists(targetname) Then System.IO.File.SetAttributes(targetname, 0) ' Clear all attributes before writing (evtl locked file)
-                                My.Computer.FileSystem.CopyFile(targetbuffer, targetname, True)
-                                Me.TextBox1.AppendText("Copy of " & targetbuffer & Environment.NewLine)
+                                My.Computer.FileSystem.CopyFile(sourcefile, targetname, True)
+                                Me.TextBox1.AppendText("Copy of " & sourcefile & Environment.NewLine)
                             Catch
-                                errorrow(0) = targetbuffer
+                                errorrow(0) = sourcefile
                                 errorrow(1) = Err.Description
                                 errorrow(2) = My.Computer.Clock.LocalTime
                                 If target = My.Settings.TargetDir Then
@@ -516,8 +516,8 @@ SkipCopy:
                                 Me.ErrMsg(errorrow(0), errorrow(1), errorrow(2), errorrow(3))
                             End Try
                         Else
-                            errorrow(0) = targetbuffer
-                            errorrow(1) = "File in use, copy later " & targetbuffer
+                            errorrow(0) = sourcefile
+                            errorrow(1) = "File in use, copy later " & sourcefile
                             errorrow(2) = My.Computer.Clock.LocalTime
                             If target = My.Settings.TargetDir Then
                                 errorrow(3) = "1"
@@ -527,7 +527,7 @@ SkipCopy:
                             Me.ErrMsg(errorrow(0), errorrow(1), errorrow(2), errorrow(3))
                         End If
                     Else
-                        Me.TextBox1.AppendText("No Copy (inexistent) of " & targetbuffer & Environment.NewLine)
+                        Me.TextBox1.AppendText("No Copy (inexistent) of " & sourcefile & Environment.NewLine)
                     End If
                 Else
                     Timer1.Enabled = False
