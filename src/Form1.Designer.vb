@@ -50,7 +50,7 @@ Partial Class Form1
         Me.TrayActionTimer = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.InformatioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.InformationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.RegisterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ChangeSettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Panel1.SuspendLayout()
@@ -324,16 +324,16 @@ Partial Class Form1
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InformatioToolStripMenuItem, Me.RegisterToolStripMenuItem, Me.ChangeSettingsToolStripMenuItem})
+        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InformationToolStripMenuItem, Me.RegisterToolStripMenuItem, Me.ChangeSettingsToolStripMenuItem})
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(58, 20)
         Me.ToolStripMenuItem1.Text = "Settings"
         '
-        'InformatioToolStripMenuItem
+        'InformationToolStripMenuItem
         '
-        Me.InformatioToolStripMenuItem.Name = "InformatioToolStripMenuItem"
-        Me.InformatioToolStripMenuItem.Size = New System.Drawing.Size(164, 22)
-        Me.InformatioToolStripMenuItem.Text = "Information"
+        Me.InformationToolStripMenuItem.Name = "InformationToolStripMenuItem"
+        Me.InformationToolStripMenuItem.Size = New System.Drawing.Size(164, 22)
+        Me.InformationToolStripMenuItem.Text = "Information"
         '
         'RegisterToolStripMenuItem
         '
@@ -408,7 +408,7 @@ Partial Class Form1
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InformatioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RegisterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Button7 As System.Windows.Forms.Button
     Friend WithEvents Button8 As System.Windows.Forms.Button

@@ -589,7 +589,7 @@ SkipCopy:
     End Sub
 
 
-    Private Sub InformatioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InformatioToolStripMenuItem.Click
+    Private Sub InformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InformationToolStripMenuItem.Click
         AboutBox1.ShowDialog()
     End Sub
 
