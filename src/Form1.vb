@@ -9,7 +9,6 @@ Public Class Form1
     Dim lastcopiedfile As String
     Dim lastcopytime As Date
     Dim blinkstart As Date
-    Dim FullcopyInSession As Boolean
     Dim FullSync As Boolean = False
     Dim CopyTarget1 As Boolean    ' True: Target1  False: Target2
     Dim CopyError As Boolean = False
