@@ -209,7 +209,6 @@ SkipCopy:
             Button7.Enabled = False
             Button8.Enabled = False
             ToolStripMenuItem1.Enabled = False
-            Timer1.Enabled = False
             My.Settings.BworkerWorks = True
             For r As Integer = DataGridView1.RowCount - 1 To 0 Step -1
                 If DataGridView1.Rows(r).Cells(3).Value = IIf(CopyTarget1, "1", "2") Then DataGridView1.Rows.RemoveAt(r)
@@ -562,7 +561,6 @@ SkipCopy:
         Button7.Enabled = True
         Button8.Enabled = True
         ToolStripMenuItem1.Enabled = True
-        My.Settings.BworkerWorks = False
         ' StartCopy turned the retry timer off. It is re-enabled so rows left in the error list
         ' are retried.
         Timer1.Enabled = True
